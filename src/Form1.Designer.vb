@@ -116,6 +116,7 @@ Partial Class Form1
         '
         'StatusStrip1
         '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.statActiveRect})
         Me.StatusStrip1.Location = New System.Drawing.Point(0, 590)
         Me.StatusStrip1.Name = "StatusStrip1"
         Me.StatusStrip1.Size = New System.Drawing.Size(984, 22)
@@ -463,6 +464,7 @@ Partial Class Form1
         '
         'timerSliceState
         '
+        Me.timerSliceState.Enabled = True
         Me.timerSliceState.Interval = 1000
         '
         'FolderBrowserDialog1

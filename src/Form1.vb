@@ -105,7 +105,7 @@ Public Class Form1
         If My.Computer.FileSystem.FileExists(appDataPath & "\ui_layout.dnb") Then
             DotNetBarManager1.LoadDefinition(appDataPath & "\ui_layout.dnb")
         Else
-            DotNetBarManager1.LoadDefinition(apppath & "\ui_layout.dnb")
+            DotNetBarManager1.LoadDefinition(IO.Path.Combine(apppath, "ui_layout.dnb"))
         End If
 
         'Populate preferences drop down of jpeg compression levels from control
@@ -556,7 +556,9 @@ Public Class Form1
         'Save DotNetBar layout definitions to file
         DotNetBarManager1.SaveDefinition(appDataPath & "\ui_layout.dnb")
 
-        Application.Exit()
+        ' Application.Exit closes every form again, this one included; under Mono that call comes
+        ' back here, so it is made only once.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
 
     End Sub
 
@@ -736,7 +738,7 @@ Public Class Form1
     End Function
 
     Private Sub UserGuideToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UserGuideToolStripMenuItem.Click
-        Dim strtarget As String = apppath & "\help\Web Slicer User Guide.chm"
+        Dim strtarget As String = IO.Path.Combine(apppath, "help", "Web Slicer User Guide.chm")
 
         Process.Start(strtarget)
     End Sub

@@ -31,7 +31,7 @@ Module Module1
     End Sub
     Public Sub saveSettings()
         Dim key As Microsoft.Win32.RegistryKey
-        key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\GarbeVo\Web Slicer", True)
+        key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\GarbeVo\Web Slicer")
         key.SetValue("FormTop", Form1.Top)
         key.SetValue("FormLeft", Form1.Left)
         key.SetValue("FormWidth", Form1.Width)
@@ -83,9 +83,9 @@ Module Module1
             End If
 
         End If
-        ' This keeps the folder including its trailing backslash, so later dialogs open where the
+        ' This keeps the folder including its trailing separator, so later dialogs open where the
         ' image was.
-        filename = Mid(filename, 1, InStrRev(filename, "\"))
+        filename = Mid(filename, 1, InStrRev(filename, Path.DirectorySeparatorChar))
         Form1.SaveFileDialog1.InitialDirectory = filename
         Form1.OpenFileDialog2.InitialDirectory = filename
 
@@ -127,7 +127,7 @@ Module Module1
             End If
 
         End If
-        filename = Mid(filename, 1, InStrRev(filename, "\"))
+        filename = Mid(filename, 1, InStrRev(filename, Path.DirectorySeparatorChar))
         Form1.SaveFileDialog1.InitialDirectory = filename
         Form1.OpenFileDialog2.InitialDirectory = filename
 
@@ -236,23 +236,23 @@ Module Module1
         winSlice.PictureBox1.Image = ImageProcessing.CropBitmap(winImage.PictureBox1.Image, Form1.SliceAreas(sliceNum).X, Form1.SliceAreas(sliceNum).Y, Form1.SliceAreas(sliceNum).Width + 1, Form1.SliceAreas(sliceNum).Height + 1)
 
         If sliceDetails(1) = "Jpeg" Then
-            ImageProcessing.SaveJpeg(exportPath & "\" & sliceDetails(0) & ".jpg", winSlice.PictureBox1.Image, CLng(sliceDetails(2)))
+            ImageProcessing.SaveJpeg(Path.Combine(exportPath, sliceDetails(0) & ".jpg"), winSlice.PictureBox1.Image, CLng(sliceDetails(2)))
         End If
         If sliceDetails(1) = "GIF" Then
             ' The colour count is passed reduced by one. For example, 256 colours gives 255, the
             ' same value PNG 8Bit uses.
             Dim enc As New ImageManipulation.OctreeQuantizer(CDbl(sliceDetails(2)) - 1, 8)
             Dim bmap As Bitmap = enc.Quantize(winSlice.PictureBox1.Image)
-            bmap.Save(exportPath & "\" & sliceDetails(0) & ".gif", System.Drawing.Imaging.ImageFormat.Gif)
+            bmap.Save(Path.Combine(exportPath, sliceDetails(0) & ".gif"), System.Drawing.Imaging.ImageFormat.Gif)
         End If
         If sliceDetails(1) = "PNG 8Bit" Then
             Dim enc As New ImageManipulation.OctreeQuantizer(255, 8)
             Dim bmap As Bitmap = enc.Quantize(winSlice.PictureBox1.Image)
-            bmap.Save(exportPath & "\" & sliceDetails(0) & ".png", System.Drawing.Imaging.ImageFormat.Png)
+            bmap.Save(Path.Combine(exportPath, sliceDetails(0) & ".png"), System.Drawing.Imaging.ImageFormat.Png)
         End If
         If sliceDetails(1) = "PNG 24Bit" Then
             Dim bmap As Bitmap = winSlice.PictureBox1.Image
-            bmap.Save(exportPath & "\" & sliceDetails(0) & ".png", System.Drawing.Imaging.ImageFormat.Png)
+            bmap.Save(Path.Combine(exportPath, sliceDetails(0) & ".png"), System.Drawing.Imaging.ImageFormat.Png)
         End If
         ' Recursion goes one level deeper per slice. The prompt appears only after the last index,
         ' sliceCount, has been exported.

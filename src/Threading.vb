@@ -47,7 +47,7 @@ Module Threading
             Dim quantizer As ImageManipulation.OctreeQuantizer = New ImageManipulation.OctreeQuantizer(255, 8)
             Dim bmp As Bitmap = quantizer.Quantize(winSlice.PictureBox1.Image)
 
-            bmp.Save(Form1.appDataPath & "\temp.png", ImageFormat.Gif)
+            bmp.Save(Form1.appDataPath & "\temp.png", ImageFormat.Png)
             Form1.wndSlicePropertiesDock.lblFileSize.Text = "Size: " & FormatNumber(GetFileSize(Form1.appDataPath & "\temp.png") / 1024, 2) & " Kb"
             temppath = Form1.appDataPath & "\temp.png"
         End If
