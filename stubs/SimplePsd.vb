@@ -49,10 +49,11 @@ Namespace Global.SimplePsd
                     Next
                 End If
 
+                ' Grayscale reads its one channel as red, green and blue.
+                Dim g As Integer = If(mode = 1, 0, 1)
+                Dim b As Integer = If(mode = 1, 0, 2)
                 Dim pixels(width * height - 1) As Integer
                 For i As Integer = 0 To pixels.Length - 1
-                    Dim g As Integer = If(mode = 1, 0, 1)
-                    Dim b As Integer = If(mode = 1, 0, 2)
                     pixels(i) = Color.FromArgb(planes(0)(i), planes(g)(i), planes(b)(i)).ToArgb()
                 Next
                 bitmap = New Bitmap(width, height, Imaging.PixelFormat.Format32bppArgb)
