@@ -54,6 +54,7 @@ Partial Class DuplicateSlice
         Me.rdoAcross.Checked = True
         Me.rdoAcross.Location = New System.Drawing.Point(15, 40)
         Me.rdoAcross.Name = "rdoAcross"
+        Me.rdoAcross.Size = New System.Drawing.Size(57, 17)
         Me.rdoAcross.TabIndex = 1
         Me.rdoAcross.TabStop = True
         Me.rdoAcross.Text = "Across"
@@ -64,6 +65,7 @@ Partial Class DuplicateSlice
         Me.rdoDown.AutoSize = True
         Me.rdoDown.Location = New System.Drawing.Point(90, 40)
         Me.rdoDown.Name = "rdoDown"
+        Me.rdoDown.Size = New System.Drawing.Size(53, 17)
         Me.rdoDown.TabIndex = 2
         Me.rdoDown.Text = "Down"
         Me.rdoDown.UseVisualStyleBackColor = True
