@@ -76,6 +76,7 @@ Module Module1
 
         ' The Tag holds the image path, and saveSliceLayout takes its default file name from it.
         Form1.PictureBox1.Tag = filename
+        sliceFilename = ""
         If System.IO.File.Exists(filename & ".slice") = True Then
             Dim iRes As Integer = MsgBox("A Slice Layout file for the selected image exists, would you like to load the slice layout?", vbYesNo, "Web Slicer - Slice File linked")
             If iRes = vbYes Then
@@ -120,6 +121,7 @@ Module Module1
         End If
 
         Form1.PictureBox1.Tag = filename
+        sliceFilename = ""
         If System.IO.File.Exists(filename & ".slice") = True Then
             Dim iRes As Integer = MsgBox("A Slice Layout file for the selected image exists, would you like to load the slice layout?", vbYesNo, "Web Slicer - Slice File linked")
             If iRes = vbYes Then
@@ -194,7 +196,7 @@ Module Module1
         If IsNothing(winImage.PictureBox1.Image) = True Then
             Exit Sub
         Else
-            ' Once a name is chosen, later saves reuse it without asking.
+            ' Once a name is chosen, later saves reuse it without asking, until another image is opened.
             If sliceFilename = "" Then
 
                 Dim filenames As String() = Split(CType(Form1.PictureBox1.Tag, String), "\")
@@ -231,6 +233,8 @@ Module Module1
         End If
         Dim sliceName As String = ""
         Dim sliceDetails() As String = Split(Form1.SliceDetails(sliceNum), "|")
+        ' An empty value is exported with the default that updateProperties shows for it.
+        If sliceDetails(2) = "" Then sliceDetails(2) = defaultSliceValue(sliceDetails(1))
         ' Stored Width and Height are one less than the slice's pixel size, so the crop adds 1.
         ' For example, a stored Width of 99 exports a 100-pixel-wide slice.
         winSlice.PictureBox1.Image = ImageProcessing.CropBitmap(winImage.PictureBox1.Image, Form1.SliceAreas(sliceNum).X, Form1.SliceAreas(sliceNum).Y, Form1.SliceAreas(sliceNum).Width + 1, Form1.SliceAreas(sliceNum).Height + 1)
@@ -470,9 +474,9 @@ Module Module1
     Public Sub verifySliceLocation(ByVal f As Integer)
         If Form1.SliceAreas(f).X < 0 Then Form1.SliceAreas(f).X = 0
         If Form1.SliceAreas(f).Y < 0 Then Form1.SliceAreas(f).Y = 0
-        ' The clamp keeps X + Width + 1 within the picture width. For example, a 500-pixel picture
-        ' and a stored Width of 99 allow X up to 400, covering pixels 400 to 499.
-        If Form1.SliceAreas(f).X > Form1.PictureBox1.Width - Form1.SliceAreas(f).Width - 1 Then Form1.SliceAreas(f).X = Form1.PictureBox1.Width - Form1.SliceAreas(f).Width - 1
-        If Form1.SliceAreas(f).Y > Form1.PictureBox1.Height - Form1.SliceAreas(f).Height - 1 Then Form1.SliceAreas(f).Y = Form1.PictureBox1.Height - Form1.SliceAreas(f).Height - 1
+        ' The clamp keeps X + Width + 1 within the unzoomed picture width. For example, a
+        ' 500-pixel picture and a stored Width of 99 allow X up to 400, covering pixels 400 to 499.
+        If Form1.SliceAreas(f).X > Form1.PictureBox1.Width \ zoomFactor - Form1.SliceAreas(f).Width - 1 Then Form1.SliceAreas(f).X = Form1.PictureBox1.Width \ zoomFactor - Form1.SliceAreas(f).Width - 1
+        If Form1.SliceAreas(f).Y > Form1.PictureBox1.Height \ zoomFactor - Form1.SliceAreas(f).Height - 1 Then Form1.SliceAreas(f).Y = Form1.PictureBox1.Height \ zoomFactor - Form1.SliceAreas(f).Height - 1
     End Sub
 End Module

@@ -19,14 +19,16 @@ Public Class ExportAndSettingsTests
     Sub ExportWritesEachSliceIntoTheFolderInItsFormat()
         RunOnUiThread(Sub()
                           StartWithImage(120, 90)
-                          SetSlices({New Rectangle(0, 0, 39, 29), New Rectangle(40, 0, 19, 9), New Rectangle(0, 30, 99, 59), New Rectangle(60, 0, 9, 19)},
-                                    {"a|Jpeg|90", "b|GIF|16", "c|PNG 8Bit|256", "d|PNG 24Bit|100"})
+                          ' A layout file may leave the value empty; e is exported with the default shown for it.
+                          SetSlices({New Rectangle(0, 0, 39, 29), New Rectangle(40, 0, 19, 9), New Rectangle(0, 30, 99, 59), New Rectangle(60, 0, 9, 19), New Rectangle(70, 0, 9, 9)},
+                                    {"a|Jpeg|90", "b|GIF|16", "c|PNG 8Bit|256", "d|PNG 24Bit|100", "e|GIF|"})
                           Dim folder As String = Path.GetDirectoryName(WriteImage("x.png", 1, 1))
-                          For i As Integer = 1 To 4
+                          For i As Integer = 1 To 5
                               WebSlicer.Module1.exportSlices(i, folder, 0)
                           Next
                           Dim expected = {Tuple.Create("a.jpg", ImageFormat.Jpeg, New Size(40, 30)), Tuple.Create("b.gif", ImageFormat.Gif, New Size(20, 10)),
-                                          Tuple.Create("c.png", ImageFormat.Png, New Size(100, 60)), Tuple.Create("d.png", ImageFormat.Png, New Size(10, 20))}
+                                          Tuple.Create("c.png", ImageFormat.Png, New Size(100, 60)), Tuple.Create("d.png", ImageFormat.Png, New Size(10, 20)),
+                                          Tuple.Create("e.gif", ImageFormat.Gif, New Size(10, 10))}
                           For Each e In expected
                               Using img As Image = Image.FromFile(Path.Combine(folder, e.Item1))
                                   Assert.Equal(e.Item2.Guid, img.RawFormat.Guid)

@@ -88,6 +88,7 @@ Public Class ImageTests
                           App.Form1.activeSlice = 1
                           WebSlicer.Threading.slicePreview(True)
                           Assert.Equal(New Size(40, 30), App.WinPreview.PictureBox1.Image.Size)
+                          Assert.Equal(Imaging.ImageFormat.Png.Guid, App.WinPreview.PictureBox1.Image.RawFormat.Guid)
                           Assert.Equal(New Size(40, 30), App.WinPreview.ClientSize)
                           Assert.Equal("WebSlicer - Slice_1 - PNG 8Bit - 40 x 30", App.WinPreview.Text)
                           Assert.Matches("^Size: [0-9.,]+ Kb$", App.Form1.wndSlicePropertiesDock.lblFileSize.Text)

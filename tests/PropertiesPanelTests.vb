@@ -64,6 +64,10 @@ Public Class PropertiesPanelTests
                           panel.numSliceHeight.Value = 10
                           Assert.Equal(New Rectangle(30, 120, 79, 9), App.Form1.SliceAreas(1))
                           Assert.Equal("80", App.Form1.wndSliceLayoutDock.lstSlices.Items(0).SubItems(2).Text)
+                          ' Zoomed in, the slice is still kept inside the picture's own 200 pixels.
+                          App.Form1.mnuZoomIn.PerformClick()
+                          panel.numSliceX.Value = 500
+                          Assert.Equal(120, App.Form1.SliceAreas(1).X)
                       End Sub)
     End Sub
 

@@ -128,6 +128,9 @@ Public Class SliceEditingTests
                           Assert.Equal(New Rectangle(100, 60, 19, 9), App.Form1.SliceAreas(2))
                           Assert.Equal("logo|PNG 8Bit|256", App.Form1.SliceDetails(2))
                           Assert.Equal(2, App.Form1.wndSliceLayoutDock.lstSlices.Items.Count)
+                          ' Another image's layout is saved under a name of its own, not over this file.
+                          WebSlicer.Module1.loadImage(WriteImage("other.png", 20, 20))
+                          Assert.Equal("", WebSlicer.Module1.sliceFilename)
                       End Sub)
     End Sub
 
