@@ -251,6 +251,10 @@ Public Class Form1
 
         ' CInt turns True into -1 and False into 0 for each drag flag.
         drawMagnificationWindow(CInt(drawRight), CInt(drawLeft), CInt(drawUp), CInt(drawDown), mouseX, mouseY)
+        penFill.Dispose()
+        penText.Dispose()
+        penDraw.Dispose()
+        textFont.Dispose()
 
     End Sub
 

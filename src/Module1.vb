@@ -19,6 +19,7 @@ Module Module1
             Form1.Left = key.GetValue("FormLeft", 10)
             Form1.Width = key.GetValue("FormWidth", 600)
             Form1.Height = key.GetValue("FormHeight", 500)
+            key.Close()
         End If
 
         ' Defaults are applied after the registry read, so missing or empty values fall back to
@@ -40,6 +41,7 @@ Module Module1
         key.SetValue("DefaultGifColours", preferences.cboDefaultGIFColors.Text)
         key.SetValue("DefaultJpegCompression", preferences.cboDefaultJpegCompression.Text)
         key.SetValue("DrawingMode", preferences.cboDrawingMode.Text)
+        key.Close()
         key = Nothing
     End Sub
     Public Sub loadImage()
@@ -248,11 +250,13 @@ Module Module1
             Dim enc As New ImageManipulation.OctreeQuantizer(CDbl(sliceDetails(2)) - 1, 8)
             Dim bmap As Bitmap = enc.Quantize(winSlice.PictureBox1.Image)
             bmap.Save(Path.Combine(exportPath, sliceDetails(0) & ".gif"), System.Drawing.Imaging.ImageFormat.Gif)
+            bmap.Dispose()
         End If
         If sliceDetails(1) = "PNG 8Bit" Then
             Dim enc As New ImageManipulation.OctreeQuantizer(255, 8)
             Dim bmap As Bitmap = enc.Quantize(winSlice.PictureBox1.Image)
             bmap.Save(Path.Combine(exportPath, sliceDetails(0) & ".png"), System.Drawing.Imaging.ImageFormat.Png)
+            bmap.Dispose()
         End If
         If sliceDetails(1) = "PNG 24Bit" Then
             Dim bmap As Bitmap = winSlice.PictureBox1.Image
@@ -349,8 +353,9 @@ Module Module1
                 lstv.Tag = i & "¬" & Form1.SliceDetails(i) & "#SliceParams#" & Form1.SliceAreas(i).X & "|" & Form1.SliceAreas(i).Y & "|" & Form1.SliceAreas(i).Width + 1 & "|" & Form1.SliceAreas(i).Height + 1
             End If
         Next
+        ' activeSlice 0 is no selection, and its unused slot 0 would match every row.
+        If Form1.activeSlice = 0 Then Exit Sub
         For i As Integer = 0 To Form1.wndSliceLayoutDock.lstSlices.Items.Count - 1
-            ' activeSlice 0 points at the unused slot 0.
             If Form1.wndSliceLayoutDock.lstSlices.Items(i).Tag.contains("¬" & Form1.SliceDetails(Form1.activeSlice)) Then
                 Form1.wndSliceLayoutDock.lstSlices.Items(i).Selected = True
                 Exit Sub
@@ -425,11 +430,14 @@ Module Module1
             ' pixels.
             zGraphic.InterpolationMode = Drawing2D.InterpolationMode.NearestNeighbor
             zGraphic.DrawImage(OriginalImage, sizeZoom, sizeImage, GraphicsUnit.Pixel)
+            zGraphic.Dispose()
 
-
+            ' The zoomed copy shown before is released; the unscaled image winImage keeps is not.
+            Dim shownImage As Image = Form1.PictureBox1.Image
             Form1.PictureBox1.Image = Nothing
             'Set PictureBox1's image property 
             Form1.PictureBox1.Image = zImage
+            If Not shownImage Is OriginalImage Then shownImage.Dispose()
             Form1.PictureBox1.Width = zImage.Width
             Form1.PictureBox1.Height = zImage.Height
 
@@ -469,7 +477,12 @@ Module Module1
 
         End If
         Dim pnPenSlice As New Pen(Color.FromArgb(200, Color.Yellow), 1)
+        zGraphic.Dispose()
+        pnCrosshair.Dispose()
+        pnPenSlice.Dispose()
+        Dim shownImage As Image = Form1.wndMagnifierDock.picMagnified.Image
         Form1.wndMagnifierDock.picMagnified.Image = zImage
+        If Not IsNothing(shownImage) Then shownImage.Dispose()
     End Sub
     Public Sub verifySliceLocation(ByVal f As Integer)
         If Form1.SliceAreas(f).X < 0 Then Form1.SliceAreas(f).X = 0

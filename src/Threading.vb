@@ -39,6 +39,7 @@ Module Threading
             Dim bmp As Bitmap = quantizer.Quantize(winSlice.PictureBox1.Image)
 
             bmp.Save(Form1.appDataPath & "\temp.gif", ImageFormat.Gif)
+            bmp.Dispose()
             Form1.wndSlicePropertiesDock.lblFileSize.Text = "Size: " & FormatNumber(GetFileSize(Form1.appDataPath & "\temp.gif") / 1024, 2) & " Kb"
             temppath = Form1.appDataPath & "\temp.gif"
         End If
@@ -48,6 +49,7 @@ Module Threading
             Dim bmp As Bitmap = quantizer.Quantize(winSlice.PictureBox1.Image)
 
             bmp.Save(Form1.appDataPath & "\temp.png", ImageFormat.Png)
+            bmp.Dispose()
             Form1.wndSlicePropertiesDock.lblFileSize.Text = "Size: " & FormatNumber(GetFileSize(Form1.appDataPath & "\temp.png") / 1024, 2) & " Kb"
             temppath = Form1.appDataPath & "\temp.png"
         End If
