@@ -13,7 +13,7 @@ Public Class Form1
     ''' Set False by every drag that changes a slice; on close an unsaved layout prompts to save.
     ''' Only the close prompt sets it back here.
     ''' </summary>
-    Public saveSate As Boolean = True 'Boolean to record whether the slice layout is saved or not
+    Public saveState As Boolean = True 'Boolean to record whether the slice layout is saved or not
     Public sb As New StringBuilder(256)
     Dim moveCheckXTrigger As Boolean
     Dim moveCheckYTrigger As Boolean
@@ -338,7 +338,7 @@ Public Class Form1
                 Me.Cursor = Cursors.Cross
                 activeSlice = sliceCount
                 PictureBox1.Invalidate()
-                saveSate = False
+                saveState = False
                 ' Leaving here skips the edge and move tests, so the slice being drawn is not also
                 ' resized or moved.
                 Exit Sub
@@ -374,7 +374,7 @@ Public Class Form1
                     SliceAreas(activeSlice).Y = e.Location.Y
                 End If
 
-                saveSate = False
+                saveState = False
             Else
                 If e.Location.X >= SliceAreas(i).X * zoomFactor + 5 And e.Location.X <= SliceAreas(i).X * zoomFactor + SliceAreas(i).Width * zoomFactor - 5 And e.Location.Y >= SliceAreas(i).Y * zoomFactor + SliceAreas(i).Height * zoomFactor - 5 And e.Location.Y <= SliceAreas(i).Y * zoomFactor + SliceAreas(i).Height * zoomFactor And Not drawUp Then
                     statActiveRect.Text = "Drag bottom edge to resize current slice"
@@ -384,7 +384,7 @@ Public Class Form1
                 End If
                 If drawDown Then
                     SliceAreas(activeSlice).Height = e.Location.Y - SliceAreas(activeSlice).Y
-                    saveSate = False
+                    saveState = False
                 Else
                     If e.Location.X >= SliceAreas(i).X * zoomFactor + SliceAreas(i).Width * zoomFactor - 5 And e.Location.X <= SliceAreas(i).X * zoomFactor + SliceAreas(i).Width * zoomFactor And e.Location.Y >= SliceAreas(i).Y * zoomFactor + 5 And e.Location.Y <= SliceAreas(i).Y * zoomFactor + SliceAreas(i).Height * zoomFactor - 5 And Not drawLeft Then
                         statActiveRect.Text = "Drag right edge to resize current slice"
@@ -394,7 +394,7 @@ Public Class Form1
                     End If
                     If drawRight Then
                         SliceAreas(activeSlice).Width = e.Location.X - SliceAreas(activeSlice).X
-                        saveSate = False
+                        saveState = False
                     Else
                         If e.Location.X >= SliceAreas(i).X * zoomFactor And e.Location.X <= SliceAreas(i).X * zoomFactor + 5 And e.Location.Y >= SliceAreas(i).Y * zoomFactor + 5 And e.Location.Y <= SliceAreas(i).Y * zoomFactor + SliceAreas(i).Height * zoomFactor - 5 And Not drawRight Then
                             statActiveRect.Text = "Drag left edge to resize current slice"
@@ -411,7 +411,7 @@ Public Class Form1
                                 SliceAreas(activeSlice).X = e.Location.X
                             End If
 
-                            saveSate = False
+                            saveState = False
                         Else
                             If e.Location.X >= SliceAreas(i).X * zoomFactor + 5 And e.Location.X <= SliceAreas(i).X * zoomFactor + SliceAreas(i).Width * zoomFactor - 5 And e.Location.Y >= SliceAreas(i).Y * zoomFactor + 5 And e.Location.Y <= SliceAreas(i).Y * zoomFactor + SliceAreas(i).Height * zoomFactor - 5 Then
                                 inside = True
@@ -448,7 +448,7 @@ Public Class Form1
                                         SliceAreas(i).Y = PictureBox1.Height - SliceAreas(i).Height - 1
                                     End If
 
-                                    saveSate = False
+                                    saveState = False
                                 Else
 
                                 End If
@@ -539,7 +539,7 @@ Public Class Form1
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim msgBoxResult As Integer
-        If Not saveSate Then
+        If Not saveState Then
             msgBoxResult = MsgBox("Your Slice Layout is unsaved, do you want to save first?", MsgBoxStyle.YesNoCancel, "Web Slicer")
             ' Cancel keeps the form open and skips saving settings and the UI layout. No discards
             ' the changes.
@@ -551,7 +551,7 @@ Public Class Form1
             If msgBoxResult = vbYes Then
                 Call saveSliceLayout()
             End If
-            saveSate = True
+            saveState = True
         End If
 
 
@@ -632,7 +632,7 @@ Public Class Form1
 
     Private Sub timerSliceState_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerSliceState.Tick
         If Not sliceFilename = "" Then
-            If saveSate = False Then
+            If saveState = False Then
                 Me.Text = "Web Slicer - " & sliceFilename
             Else
                 Me.Text = "Web Slicer - " & sliceFilename

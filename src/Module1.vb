@@ -220,7 +220,7 @@ Module Module1
             Next
 
             strWriter.Close()
-            Form1.saveSate = True
+            Form1.saveState = True
         End If
     End Sub
     Public Sub exportSlices(Optional ByVal sliceNum As Integer = 0, Optional ByVal exportPath As String = "", Optional ByVal recursive As Integer = 0)

@@ -55,7 +55,7 @@ Module SliceTools
     ''' Marks the layout unsaved and refreshes the Slice Layout list and the canvas.
     ''' </summary>
     Public Sub sliceLayoutChanged()
-        Form1.saveSate = False
+        Form1.saveState = False
         updateSliceList()
         Form1.PictureBox1.Invalidate()
     End Sub

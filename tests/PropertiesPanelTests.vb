@@ -9,7 +9,7 @@ Public Class PropertiesPanelTests
         SetSlices({New Rectangle(10, 20, 49, 29), New Rectangle(100, 60, 19, 9)}, {"Slice_1|Jpeg|85", "Slice_2|GIF|32"})
         App.Form1.activeSlice = 1
         WebSlicer.Module1.updateProperties(1)
-        App.Form1.saveSate = True
+        App.Form1.saveState = True
         Return App.Form1.wndSlicePropertiesDock
     End Function
 
@@ -20,7 +20,7 @@ Public Class PropertiesPanelTests
                           panel.txtSliceName.Text = "header"
                           Assert.Equal("header|Jpeg|85", App.Form1.SliceDetails(1))
                           Assert.Equal("header", App.Form1.wndSliceLayoutDock.lstSlices.Items(0).Text)
-                          Assert.False(App.Form1.saveSate)
+                          Assert.False(App.Form1.saveState)
                           Assert.Matches("^Size: [0-9.,]+ Kb$", panel.lblFileSize.Text)
                       End Sub)
     End Sub
@@ -83,7 +83,7 @@ Public Class PropertiesPanelTests
                           WebSlicer.Module1.updateProperties(1)
                           Assert.Equal(areas, App.Form1.SliceAreas)
                           Assert.Equal(details, App.Form1.SliceDetails)
-                          Assert.True(App.Form1.saveSate)
+                          Assert.True(App.Form1.saveState)
                       End Sub)
     End Sub
 

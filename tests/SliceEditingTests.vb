@@ -59,7 +59,7 @@ Public Class SliceEditingTests
                           ' Moved against the picture's right edge, it stops at the last pixel.
                           Drag(New Point(100, 80), New Point(130, 80), New Point(160, 80))
                           Assert.Equal(New Rectangle(100, 65, 99, 49), f.SliceAreas(1))
-                          Assert.False(f.saveSate)
+                          Assert.False(f.saveState)
 
                           ' A drag on the left edge moves that edge and keeps the right one.
                           Drag(New Point(102, 90), New Point(90, 90), New Point(80, 90))
@@ -119,7 +119,7 @@ Public Class SliceEditingTests
                           Dim file As String = Path.GetTempFileName()
                           WebSlicer.Module1.sliceFilename = file
                           WebSlicer.Module1.saveSliceLayout()
-                          Assert.True(App.Form1.saveSate)
+                          Assert.True(App.Form1.saveState)
                           Assert.Equal({"top|Jpeg|70#SliceParams#10|20|49|29", "logo|PNG 8Bit|256#SliceParams#100|60|19|9"}, IO.File.ReadAllLines(file))
 
                           SetSlices({}, {})

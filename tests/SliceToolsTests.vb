@@ -35,7 +35,7 @@ Public Class SliceToolsTests
                           Assert.Equal(New Rectangle(66, 25, 34, 24), App.Form1.SliceAreas(6))
                           Assert.Equal("Slice_6|Jpeg|85", App.Form1.SliceDetails(6))
                           Assert.Equal(6, App.Form1.wndSliceLayoutDock.lstSlices.Items.Count)
-                          Assert.False(App.Form1.saveSate)
+                          Assert.False(App.Form1.saveState)
                       End Sub)
     End Sub
 
