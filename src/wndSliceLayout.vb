@@ -7,12 +7,12 @@ Public Class wndSliceLayout
     ''' <summary>
     ''' Runs on drop and moves the selected rows to the row under the cursor.
     ''' </summary>
-    Private Sub lstSlices_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstSlices.DragDrop
+    Private Sub lstSlices_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstSlices.DragDrop
         Dim i As Integer = 0
         Dim MousePoint As Point
         Dim ClientMousePoint As Point
         Dim DropIndex As Integer
-        Dim FocusedItem As ListViewItem
+        Dim DropItem As ListViewItem
         Dim TargetIndex As Integer
         Dim CurrentItem As ListViewItem
         Dim MovedItems(0) As ListViewItem
@@ -30,17 +30,17 @@ Public Class wndSliceLayout
         ClientMousePoint = Me.lstSlices.PointToClient(MousePoint)
 
         'Get the index.
-        FocusedItem = lstSlices.GetItemAt(ClientMousePoint.X, ClientMousePoint.Y)
+        DropItem = lstSlices.GetItemAt(ClientMousePoint.X, ClientMousePoint.Y)
 
         ' A drop on empty space below the last row moves nothing.
-        If FocusedItem Is Nothing Then
+        If DropItem Is Nothing Then
 
             Exit Sub
 
         End If
 
         'Create the required target index.
-        DropIndex = FocusedItem.Index()
+        DropIndex = DropItem.Index()
 
         'Create an array of the dragged items. If you wanted to check them then now would be the time...
         ReDim MovedItems(Me.lstSlices.SelectedItems.Count())
@@ -97,7 +97,7 @@ Public Class wndSliceLayout
     ''' Only data carrying a ListView selection gets the Move effect; anything else leaves it at
     ''' None, so no drop follows.
     ''' </summary>
-    Private Sub lstSlices_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstSlices.DragEnter
+    Private Sub lstSlices_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstSlices.DragEnter
 
         For j = 0 To e.Data.GetFormats.Length - 1
             If e.Data.GetFormats()(j).Equals("System.Windows.Forms.ListView+SelectedListViewItemCollection") Then
@@ -109,7 +109,7 @@ Public Class wndSliceLayout
     ''' <summary>
     ''' Drags the selection collection, whose type name is the format checked on enter.
     ''' </summary>
-    Private Sub ListView1_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles lstSlices.ItemDrag
+    Private Sub lstSlices_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles lstSlices.ItemDrag
         lstSlices.DoDragDrop(lstSlices.SelectedItems, DragDropEffects.Move)
     End Sub
 
@@ -133,8 +133,7 @@ Public Class wndSliceLayout
             Dim strData() As String = Split(lstSlices.SelectedItems(0).Tag, "¬")
             Form1.activeSlice = strData(0)
             Dim answer As Integer = MsgBox("Are you sure you want to delete the active slice '" + lstSlices.SelectedItems(0).Text + "' ?", MsgBoxStyle.YesNo, "WebSlicer - Delete Slice")
-            ' 6 is the Yes result.
-            If answer = 6 Then
+            If answer = vbYes Then
                 lstSlices.SelectedItems(0).Remove()
 
                 ' The slice arrays are rebuilt in list order, so ids become 1-based positions and
@@ -182,8 +181,7 @@ Public Class wndSliceLayout
         If lstSlices.SelectedItems.Count < 2 Then
             MsgBox("You must select more than 1 slice", MsgBoxStyle.Exclamation, "Web Slicer")
         End If
-        Dim firstSlice As Integer = 0
-        firstSlice = Form1.activeSlice
+        Dim firstSlice As Integer = Form1.activeSlice
         ' Selected row 0 is skipped and the active slice is the reference. An active slice of 0
         ' means nothing moves.
         If Not firstSlice = 0 Then
@@ -201,9 +199,7 @@ Public Class wndSliceLayout
             Exit Sub
         End If
         'right side
-        Dim selectedOriginal As String = lstSlices.SelectedItems(0).Text
-        Dim firstSlice As Integer = 0
-        firstSlice = Form1.activeSlice
+        Dim firstSlice As Integer = Form1.activeSlice
         ' Right edges are matched: with an active X of 10 and Width of 90, pos is 100, and a slice
         ' of width 30 gets X 70.
         Dim pos As Integer = Form1.SliceAreas(firstSlice).X + Form1.SliceAreas(firstSlice).Width
@@ -220,9 +216,7 @@ Public Class wndSliceLayout
             MsgBox("You must select more than 1 slice", MsgBoxStyle.Exclamation, "Web Slicer")
             Exit Sub
         End If
-        Dim selectedOriginal As String = lstSlices.SelectedItems(0).Text
-        Dim firstSlice As Integer = 0
-        firstSlice = Form1.activeSlice
+        Dim firstSlice As Integer = Form1.activeSlice
         ' Bottom edges are matched the same way, using Y plus Height.
         Dim pos As Integer = Form1.SliceAreas(firstSlice).Y + Form1.SliceAreas(firstSlice).Height
         If Not firstSlice = 0 Then
@@ -238,9 +232,7 @@ Public Class wndSliceLayout
             MsgBox("You must select more than 1 slice", MsgBoxStyle.Exclamation, "Web Slicer")
             Exit Sub
         End If
-        Dim selectedOriginal As String = lstSlices.SelectedItems(0).Text
-        Dim firstSlice As Integer = 0
-        firstSlice = Form1.activeSlice
+        Dim firstSlice As Integer = Form1.activeSlice
         Dim pos As Integer = Form1.SliceAreas(firstSlice).Y
         If Not firstSlice = 0 Then
             For selected As Integer = 1 To lstSlices.SelectedItems.Count - 1
