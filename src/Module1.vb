@@ -53,11 +53,11 @@ Module Module1
         If filename = Nothing Then Exit Sub
 
         If LCase(filename).EndsWith(".psd") = True Then
-            Dim idk As Integer
+            Dim loadResult As Integer
             Dim oImage As SimplePsd.CPSD = New SimplePsd.CPSD
 
-            idk = oImage.Load(filename)
-            If idk = 0 Then
+            loadResult = oImage.Load(filename)
+            If loadResult = 0 Then
 
                 ' winImage keeps the unscaled image, and Form1 shows the working copy that zoom
                 ' replaces.
@@ -102,11 +102,11 @@ Module Module1
             Exit Sub
         End If
         If LCase(filename).EndsWith(".psd") = True Then
-            Dim idk As Integer
+            Dim loadResult As Integer
             Dim oImage As SimplePsd.CPSD = New SimplePsd.CPSD
 
-            idk = oImage.Load(filename)
-            If idk = 0 Then
+            loadResult = oImage.Load(filename)
+            If loadResult = 0 Then
 
                 Form1.PictureBox1.Image = Image.FromHbitmap(oImage.GetHBitmap())
                 winImage.PictureBox1.Image = Form1.PictureBox1.Image
@@ -154,7 +154,7 @@ Module Module1
 
         ' Each line reads "name|format|quality#SliceParams#X|Y|Width|Height", the same form
         ' saveSliceLayout writes. Width and Height are in the stored, one-less form.
-        Dim TestArray() As String = Split(sLayout, Chr(10))
+        Dim sliceLines() As String = Split(sLayout, Chr(10))
 
         ReDim Form1.SliceAreas(-1)
         ReDim Form1.SliceDetails(-1)
@@ -164,14 +164,14 @@ Module Module1
         ' WriteLine ends every line with a line break, so even a one-slice file splits into two
         ' elements. Only a file with no line break at all is treated as empty. The existing slices
         ' have already been cleared by then.
-        If UBound(TestArray) = 0 Then
+        If UBound(sliceLines) = 0 Then
             MsgBox("Slice Layout file contained not slices")
             Exit Sub
         End If
 
-        For Each sLyt As String In TestArray
-            If Trim(sLyt) = "" Then Continue For
-            Dim tstA() As String = Split(sLyt, "#SliceParams#")
+        For Each sliceLine As String In sliceLines
+            If Trim(sliceLine) = "" Then Continue For
+            Dim lineParts() As String = Split(sliceLine, "#SliceParams#")
             Form1.sliceCount += 1
 
 
@@ -181,12 +181,12 @@ Module Module1
             ReDim Preserve Form1.SliceDetails(Form1.sliceCount)
 
 
-            Form1.SliceDetails(Form1.sliceCount) = tstA(0)
-            Dim tstB() As String = Split(tstA(1), "|")
-            Form1.SliceAreas(Form1.sliceCount).X = CInt(tstB(0))
-            Form1.SliceAreas(Form1.sliceCount).Y = CInt(tstB(1))
-            Form1.SliceAreas(Form1.sliceCount).Width = CInt(tstB(2))
-            Form1.SliceAreas(Form1.sliceCount).Height = CInt(tstB(3))
+            Form1.SliceDetails(Form1.sliceCount) = lineParts(0)
+            Dim areaValues() As String = Split(lineParts(1), "|")
+            Form1.SliceAreas(Form1.sliceCount).X = CInt(areaValues(0))
+            Form1.SliceAreas(Form1.sliceCount).Y = CInt(areaValues(1))
+            Form1.SliceAreas(Form1.sliceCount).Width = CInt(areaValues(2))
+            Form1.SliceAreas(Form1.sliceCount).Height = CInt(areaValues(3))
 
         Next
 
@@ -229,8 +229,8 @@ Module Module1
         If Form1.SliceMouseDown = True Then Exit Sub
 
         If exportPath = "" Then
-            Dim FolderBrowser As DialogResult = Form1.FolderBrowserDialog1.ShowDialog
-            If FolderBrowser = vbCancel Then Exit Sub
+            Dim folderResult As DialogResult = Form1.FolderBrowserDialog1.ShowDialog
+            If folderResult = vbCancel Then Exit Sub
             exportPath = Form1.FolderBrowserDialog1.SelectedPath
         End If
         Dim sliceName As String = ""
@@ -476,10 +476,8 @@ Module Module1
             zGraphic.DrawRectangle(pnCrosshair, New Rectangle(72, 72, 6, 6))
 
         End If
-        Dim pnPenSlice As New Pen(Color.FromArgb(200, Color.Yellow), 1)
         zGraphic.Dispose()
         pnCrosshair.Dispose()
-        pnPenSlice.Dispose()
         Dim shownImage As Image = Form1.wndMagnifierDock.picMagnified.Image
         Form1.wndMagnifierDock.picMagnified.Image = zImage
         If Not IsNothing(shownImage) Then shownImage.Dispose()
