@@ -80,7 +80,7 @@ Public Class Form1
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Application.AddMessageFilter(CType(Me, IMessageFilter))
+        Application.AddMessageFilter(Me)
         ' Reading Me.Handle forces the window handle to exist, so the form can be registered for
         ' WM_DROPFILES here in the constructor.
         DragAcceptFiles(Me.Handle, True)
@@ -176,14 +176,14 @@ Public Class Form1
 
         Dim i As Integer
 
-        Dim penFill As SolidBrush = New SolidBrush(Color.FromArgb(65, Color.Yellow))
-        Dim penText As SolidBrush = New SolidBrush(Color.FromArgb(200, Color.Black))
+        Dim brushFill As SolidBrush = New SolidBrush(Color.FromArgb(65, Color.Yellow))
+        Dim brushText As SolidBrush = New SolidBrush(Color.FromArgb(200, Color.Black))
         Dim penDraw As System.Drawing.Pen = New System.Drawing.Pen(Color.FromArgb(200, Color.Yellow), 1)
 
         Dim zoomOffsetSize As Integer = 0
 
         Dim textFont As New Font("Arial", 7)
-        Dim temp As String = ""
+        Dim formatLabel As String = ""
 
         For i = 1 To sliceCount
             ' Comparing to Nothing compares to an empty Rectangle, so unused slots with all zero
@@ -192,33 +192,33 @@ Public Class Form1
 
                 'Draw rectangle with colour samples appropriate to each slice format
                 If Not InStr(SliceDetails(i), "|Jpeg|") = 0 Then
-                    penFill.Color = Color.FromArgb(65, Color.DarkMagenta)
+                    brushFill.Color = Color.FromArgb(65, Color.DarkMagenta)
                     penDraw.Color = Color.FromArgb(200, Color.DarkMagenta)
-                    temp = "Jpeg"
+                    formatLabel = "Jpeg"
                 End If
 
                 If Not InStr(SliceDetails(i), "|GIF|") = 0 Then
-                    penFill.Color = Color.FromArgb(65, Color.Cyan)
+                    brushFill.Color = Color.FromArgb(65, Color.Cyan)
                     penDraw.Color = Color.FromArgb(200, Color.Cyan)
-                    temp = "GIF"
+                    formatLabel = "GIF"
                 End If
 
                 If Not InStr(SliceDetails(i), "|PNG 8Bit|") = 0 Then
-                    penFill.Color = Color.FromArgb(65, Color.Aquamarine)
+                    brushFill.Color = Color.FromArgb(65, Color.Aquamarine)
                     penDraw.Color = Color.FromArgb(200, Color.Aquamarine)
-                    temp = "PNG8"
+                    formatLabel = "PNG8"
                 End If
 
                 If Not InStr(SliceDetails(i), "|PNG 24Bit|") = 0 Then
-                    penFill.Color = Color.FromArgb(65, Color.Coral)
+                    brushFill.Color = Color.FromArgb(65, Color.Coral)
                     penDraw.Color = Color.FromArgb(200, Color.Coral)
-                    temp = "PNG24"
+                    formatLabel = "PNG24"
                 End If
 
                 ' The active slice is drawn green whatever its format, but the label still shows
                 ' the format found above.
                 If activeSlice = i Then
-                    penFill.Color = Color.FromArgb(65, Color.Green)
+                    brushFill.Color = Color.FromArgb(65, Color.Green)
                     penDraw.Color = Color.FromArgb(200, Color.Green)
 
                     'Draw the resize handles for the active slice
@@ -233,7 +233,7 @@ Public Class Form1
                 End If
 
                 'Draw the text label that sits inside the main box with the slice name and format
-                e.Graphics.DrawString(Mid(SliceDetails(i), 1, InStr(SliceDetails(i), "|") - 1) & " - " & temp, textFont, penText, _
+                e.Graphics.DrawString(Mid(SliceDetails(i), 1, InStr(SliceDetails(i), "|") - 1) & " - " & formatLabel, textFont, brushText, _
                     New Point(SliceAreas(i).X * zoomFactor + 2, SliceAreas(i).Y * zoomFactor + 2))
 
 
@@ -244,15 +244,15 @@ Public Class Form1
                 End If
 
                 'Draw the main semi-transparent box and the border to indicate the slice area
-                e.Graphics.FillRectangle(penFill, SliceAreas(i).X * zoomFactor - (zoomFactor - 1), SliceAreas(i).Y * zoomFactor - (zoomFactor - 1), SliceAreas(i).Width * zoomFactor + (zoomFactor * 2 - zoomFactor) - (zoomOffsetSize * zoomFactor), SliceAreas(i).Height * zoomFactor + (zoomFactor * 2 - zoomFactor) - (zoomOffsetSize * zoomFactor))
+                e.Graphics.FillRectangle(brushFill, SliceAreas(i).X * zoomFactor - (zoomFactor - 1), SliceAreas(i).Y * zoomFactor - (zoomFactor - 1), SliceAreas(i).Width * zoomFactor + (zoomFactor * 2 - zoomFactor) - (zoomOffsetSize * zoomFactor), SliceAreas(i).Height * zoomFactor + (zoomFactor * 2 - zoomFactor) - (zoomOffsetSize * zoomFactor))
                 e.Graphics.DrawRectangle(penDraw, SliceAreas(i).X * zoomFactor - (zoomFactor - 1), SliceAreas(i).Y * zoomFactor - (zoomFactor - 1), SliceAreas(i).Width * zoomFactor + (zoomFactor * 2 - zoomFactor) - (zoomOffsetSize * zoomFactor), SliceAreas(i).Height * zoomFactor + (zoomFactor * 2 - zoomFactor) - (zoomOffsetSize * zoomFactor))
             End If
         Next
 
         ' CInt turns True into -1 and False into 0 for each drag flag.
         drawMagnificationWindow(CInt(drawRight), CInt(drawLeft), CInt(drawUp), CInt(drawDown), mouseX, mouseY)
-        penFill.Dispose()
-        penText.Dispose()
+        brushFill.Dispose()
+        brushText.Dispose()
         penDraw.Dispose()
         textFont.Dispose()
 
