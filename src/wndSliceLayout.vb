@@ -145,28 +145,28 @@ Public Class wndSliceLayout
 
                 For i = 0 To lstSlices.Items.Count() - 1
 
-                    Dim strLines() As String = Split(lstSlices.Items(i).Tag, "¬")
-                    Dim sliceData As String = strLines(1)
+                    Dim tagParts() As String = Split(lstSlices.Items(i).Tag, "¬")
+                    Dim sliceData As String = tagParts(1)
 
                     ' Rows with blank data get no id.
                     If Not (Trim(sliceData) = "") Then
-                        Dim sliceLine() As String = Split(sliceData, "#SliceParams#")
+                        Dim lineParts() As String = Split(sliceData, "#SliceParams#")
 
                         Form1.sliceCount += 1
 
                         ReDim Preserve Form1.SliceAreas(Form1.sliceCount)
                         ReDim Preserve Form1.SliceDetails(Form1.sliceCount)
 
-                        Form1.SliceDetails(Form1.sliceCount) = sliceLine(0)
+                        Form1.SliceDetails(Form1.sliceCount) = lineParts(0)
 
-                        Dim globalProps() As String = Split(sliceLine(1), "|")
+                        Dim areaValues() As String = Split(lineParts(1), "|")
 
-                        Form1.SliceAreas(Form1.sliceCount).X = globalProps(0)
-                        Form1.SliceAreas(Form1.sliceCount).Y = globalProps(1)
+                        Form1.SliceAreas(Form1.sliceCount).X = areaValues(0)
+                        Form1.SliceAreas(Form1.sliceCount).Y = areaValues(1)
                         ' Stored sizes are one less than in the Tag, so "10|20|100|50" gives width
                         ' 99 and height 49.
-                        Form1.SliceAreas(Form1.sliceCount).Width = globalProps(2) - 1
-                        Form1.SliceAreas(Form1.sliceCount).Height = globalProps(3) - 1
+                        Form1.SliceAreas(Form1.sliceCount).Width = areaValues(2) - 1
+                        Form1.SliceAreas(Form1.sliceCount).Height = areaValues(3) - 1
                     End If
                 Next
                 Form1.PictureBox1.Invalidate()
